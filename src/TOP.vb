@@ -13,6 +13,8 @@ Public Class TOP
 
         MachineName = Process.GetCurrentProcess().ProcessName
         myProcess = Process.GetProcessesByName(MachineName)
+        ' Under Mono another copy goes by the runtime's name; only its command line names the program.
+        myProcess = myProcess.Concat(Process.GetProcessesByName("mono-sgen").Where(Function(p) IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(MachineName & ".exe"))).ToArray()
 
         ' This process is always in the list, so an upper bound above zero means another copy is
         ' already running.
