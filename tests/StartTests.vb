@@ -1,0 +1,44 @@
+Public Class StartTests
+    Inherits ProgramTest
+
+    <Fact>
+    Public Sub SplashThenMainWindow()
+        NewData()
+        Dim top = 住所録.My.MyProject.Forms.TOP
+        top.Show()
+        Dim until = Date.Now.AddSeconds(10)
+        While Not 住所録.My.MyProject.Forms.MainForm.Visible AndAlso Date.Now < until
+            Application.DoEvents()
+        End While
+        Assert.False(top.Visible)
+        Assert.Equal({"メニュー", "メイン画面", "お知らせ"}, 住所録.My.MyProject.Forms.MainForm.MdiChildren.Where(Function(f) f.Visible).Select(Function(f) f.Text))
+        Assert.False(Child(Of Main_F)().V_001.Visible)
+    End Sub
+End Class
+
+Public Class SecondCopyTests
+    Inherits ProgramTest
+
+    <Fact>
+    Public Sub ASecondCopySaysSoAndEnds()
+        NewData()
+        Dim folder = AppDomain.CurrentDomain.BaseDirectory
+        IO.File.Copy(Data, IO.Path.Combine(folder, "data"), True)
+        Dim copy As New ProcessStartInfo("mono", "part.exe") With {.WorkingDirectory = folder, .UseShellExecute = False}
+        Dim first = Process.Start(copy)
+        ' The splash shows once the first copy has looked for others.
+        Process.Start("xdotool", "search --sync --name ^Form1$").WaitForExit(30000)
+        Dim second = Process.Start(copy)
+        ' Its box is the one window named after the program; a press of Return answers it.
+        Dim answer = Process.Start("xdotool", "search --sync --name ^part$ key --window %1 Return")
+        Try
+            Assert.True(second.WaitForExit(30000))
+            Assert.False(first.HasExited)
+        Finally
+            For Each started In {first, second, answer}
+                If Not started.HasExited Then started.Kill()
+            Next
+            IO.File.Delete(IO.Path.Combine(folder, "data"))
+        End Try
+    End Sub
+End Class
