@@ -71,6 +71,7 @@ Public Class 一覧
                 If Set1.ret_mes = 2 Then
                     Exit Sub
                 End If
+                Set1.set_flag = 0
             End If
 
             ' s_flag holds the view chosen by h_001, h_002 or h_003. With 0 no view has been

@@ -105,13 +105,18 @@ Public Class CardTests
         list.h_004.PerformClick()
         ClickCell(list.DGV2, 2, 0)
         Dim menu = Child(Of 住所録.menu)()
-        For Each choice As Button In {list.h_001, list.h_003, list.h_006, menu.b_001, menu.b_002}
+        For Each choice As Button In {list.h_001, list.h_003, list.h_004, list.h_006, menu.b_001, menu.b_002}
             Assert.Equal({"編集中のデータがありますが、よろしいですか？"}, Answer(DialogResult.Cancel, AddressOf choice.PerformClick))
             Assert.Equal("○", list.DGV2.Rows(0).Cells(2).Value)
             Assert.True(list.Visible)
         Next
 
-        Answer(DialogResult.OK, AddressOf menu.b_002.PerformClick)
+        Answer(DialogResult.OK, AddressOf list.h_004.PerformClick)
+        Assert.Equal("×", list.DGV2.Rows(0).Cells(2).Value)
+        Assert.Empty(Answer(DialogResult.OK, AddressOf list.h_003.PerformClick))
+        list.h_004.PerformClick()
+        ClickCell(list.DGV2, 2, 0)
+        Assert.Equal({"編集中のデータがありますが、よろしいですか？"}, Answer(DialogResult.OK, AddressOf menu.b_002.PerformClick))
         Assert.False(list.Visible)
         Assert.Equal({"人1"}, Names(Child(Of 検索)().DGV1))
         Assert.Equal({Ones()}, Flags("年賀"))
