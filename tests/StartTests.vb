@@ -13,6 +13,7 @@ Public Class StartTests
         Assert.False(top.Visible)
         Assert.Equal({"メニュー", "メイン画面", "お知らせ"}, 住所録.My.MyProject.Forms.MainForm.MdiChildren.Where(Function(f) f.Visible).Select(Function(f) f.Text))
         Assert.False(Child(Of Main_F)().V_001.Visible)
+        住所録.My.MyProject.Forms.TOP = Nothing
     End Sub
 End Class
 
@@ -27,7 +28,7 @@ Public Class SecondCopyTests
         Dim copy As New ProcessStartInfo("mono", "part.exe") With {.WorkingDirectory = folder, .UseShellExecute = False}
         Dim first = Process.Start(copy)
         ' The splash shows once the first copy has looked for others.
-        Process.Start("xdotool", "search --sync --name ^Form1$").WaitForExit(30000)
+        Process.Start("xdotool", "search --sync --onlyvisible --name ^Form1$").WaitForExit(30000)
         Dim second = Process.Start(copy)
         ' Its box is the one window named after the program; a press of Return answers it.
         Dim answer = Process.Start("xdotool", "search --sync --name ^part$ key --window %1 Return")
