@@ -44,7 +44,7 @@ Public MustInherit Class ProgramTest
             connection.Open()
             Using command As New SqliteCommand(sql, connection), reader = command.ExecuteReader()
                 While reader.Read()
-                    If reader.FieldCount > 0 Then rows.Add(Convert.ToString(reader(0)))
+                    rows.Add(Convert.ToString(reader(0)))
                 End While
             End Using
         End Using
