@@ -139,6 +139,9 @@ Public Class 一覧
                 End If
 
             End If
+            ' Mono selects the clicked cell only after CellClick, and a selected cell is painted
+            ' White; clearing again once the click is done shows the cell's own colour.
+            BeginInvoke(New MethodInvoker(AddressOf DGV2.ClearSelection))
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)

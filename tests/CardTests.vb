@@ -50,6 +50,21 @@ Public Class CardTests
     End Sub
 
     <Fact>
+    Public Sub AClickedNameIsLeftUnselectedSoItsColourShows()
+        Dim list = OpenList(2)
+        list.h_001.PerformClick()
+        list.h_004.PerformClick()
+        Dim cell = list.DGV2.GetCellDisplayRectangle(1, 0, False)
+        Dim press As New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0)
+        For Each handler In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
+            GetType(DataGridView).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list.DGV2, {press})
+        Next
+        Application.DoEvents()
+        Assert.Equal(Color.Pink, list.DGV2.Rows(0).Cells(1).Style.BackColor)
+        Assert.Empty(list.DGV2.SelectedCells)
+    End Sub
+
+    <Fact>
     Public Sub YearListTogglesAndWritesTheYearOnly()
         Dim list = OpenList(2)
         Query("UPDATE kanri SET 暑中 = '" & Ones(ThisYear) & "' WHERE 管理ID = 1")
