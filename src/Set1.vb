@@ -45,7 +45,7 @@ Module Set1
     Public cnAcs As OleDbConnection
     'データ接続
     Public Function DBAcsConnect() As Boolean
-        ' Any failure to open is swallowed and only shows as False, and cnAcs is replaced on every
+        ' A failure to open shows its message and returns False, and cnAcs is replaced on every
         ' call.
         DBAcsConnect = False
         Try
@@ -54,6 +54,7 @@ Module Set1
             cnAcs.Open()
             DBAcsConnect = True
         Catch ex As System.Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
     ''' <summary>

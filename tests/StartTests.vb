@@ -15,6 +15,17 @@ Public Class StartTests
         Assert.False(Child(Of Main_F)().V_001.Visible)
         住所録.My.MyProject.Forms.TOP = Nothing
     End Sub
+
+    <Fact>
+    Public Sub ConnectSaysWhyItFailsOnAMissingFileAndCreatesNone()
+        NewData()
+        Set1.SYSTEM_MDBPATH = Data & "-missing"
+        Dim connected As Boolean = True
+        Assert.Single(Answer(DialogResult.OK, Sub() connected = Set1.DBAcsConnect()))
+        Assert.False(connected)
+        Assert.False(IO.File.Exists(Set1.SYSTEM_MDBPATH))
+        Assert.True(Set1.DBAcsClose())
+    End Sub
 End Class
 
 Public Class SecondCopyTests
