@@ -55,7 +55,7 @@ Public Class Main_F
         Catch ex As Exception                       'エラー
             MsgBox(ex.Message, vbCritical)          'エラーメッセージを表示
         Finally
-
+            DBAcsClose()
         End Try
 
 
@@ -111,7 +111,7 @@ Public Class Main_F
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical)          'エラーメッセージを表示
         Finally
-
+            DBAcsClose()
         End Try
 
 

@@ -151,6 +151,7 @@ Public Class New_F
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             Exit Try
         Finally
+            DBAcsClose()
         End Try
     End Sub
 
@@ -190,8 +191,8 @@ Public Class New_F
                         d_007.Text = nz(dr.Item("メモ"), "")
                         d_008.Checked = nz(dr.Item("削除フラグ"), "")
                     End While
-                    dr.Close()
                 End If
+                dr.Close()
             Else
                 'SQL作成
                 myCommand.CommandText = "SELECT * FROM kanri"
@@ -205,17 +206,17 @@ Public Class New_F
                     While dr.Read()
                         i = i + 1
                     End While
-                    dr.Close()
                 End If
+                dr.Close()
 
                 d_001.Text = i + 1
-                DBAcsClose()
             End If
             Exit Try
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             Exit Try
         Finally
+            DBAcsClose()
         End Try
     End Sub
 End Class

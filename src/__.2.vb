@@ -37,12 +37,12 @@ Public Class 検索
                 Do While dr.Read()
                     Me.DGV1.Rows.Add("編集", nz(dr("管理ID"), ""), nz(dr("名前"), ""), nz(dr("住所"), ""))
                 Loop
-                dr.Close()
             End If
-            DBAcsClose()
+            dr.Close()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
+            DBAcsClose()
         End Try
     End Sub
 
@@ -96,22 +96,21 @@ Public Class 検索
                         Menu_frmB_2.Text = "詳細情報－管理ID：" & ID_Set
                         ' The birth date is held as a number. For example, 19800512 is shown as
                         ' 1980年05月12日.
-                        Menu_frmB_2.Controls("T_001").Text = nz(dr("名前"), "") & "　" & Format(Int(nz(dr("生年月日"), "")), "0000年00月00日")
+                        Menu_frmB_2.Controls("T_001").Text = nz(dr("名前"), "") & "　" & Format(Int(nz(dr("生年月日"), 0)), "0000年00月00日")
                         Menu_frmB_2.Controls("T_002").Text = "〒" & nz(dr("郵便番号"), "")
                         Menu_frmB_2.Controls("T_003").Text = nz(dr("住所"), "")
                         Menu_frmB_2.Controls("T_004").Text = "℡：" & nz(dr("電話番号"), "")
                         Menu_frmB_2.Controls("T_005").Text = nz(dr("メモ"), "")
                         Menu_frmB_2.Controls("i_002").Visible = True
                     Loop
-                    dr.Close()
                 End If
-                DBAcsClose()
+                dr.Close()
             End If
             DGV1.ClearSelection()
         Catch eex As Exception
             MsgBox(eex.Message, MsgBoxStyle.Critical)
         Finally
-
+            DBAcsClose()
         End Try
     End Sub
 
@@ -151,9 +150,9 @@ Public Class 検索
                 myCommand.Parameters.Clear()
                 myCommand.Parameters.AddWithValue("?", "%" & d_003.Text & "%")
             End If
-            ' With all three boxes empty, none of the blocks above applies, so the full undeleted
-            ' list is shown whichever option is chosen.
-            If d_001.Text = "" And d_002.Text = "" And d_003.Text = "" Then
+            ' When none of the blocks above applies, as when the checked option's box is empty or no
+            ' option is checked, the full undeleted list is shown.
+            If Not ((RB1.Checked And d_001.Text <> "") Or (RB2.Checked And d_002.Text <> "") Or (RB3.Checked And d_003.Text <> "")) Then
                 myCommand.CommandText = "SELECT * FROM kanri WHERE 削除フラグ = False Order By 管理ID"
                 myCommand.Parameters.Clear()
             End If
@@ -165,13 +164,13 @@ Public Class 検索
                 Do While dr.Read()
                     Me.DGV1.Rows.Add("編集", nz(dr("管理ID"), ""), nz(dr("名前"), ""), nz(dr("住所"), ""))
                 Loop
-                dr.Close()
             End If
+            dr.Close()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
-
+            DBAcsClose()
         End Try
     End Sub
 

@@ -344,6 +344,7 @@ Public Class 一覧
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
+            DBAcsClose()
         End Try
     End Sub
 
@@ -413,6 +414,7 @@ Public Class 一覧
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
+            DBAcsClose()
         End Try
     End Sub
 
@@ -526,6 +528,7 @@ Public Class 一覧
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
+            DBAcsClose()
         End Try
     End Sub
 
@@ -688,6 +691,8 @@ Public Class 一覧
                     dr.Close()
                 Else
                     dr.Close()
+                    ' A record deleted since the list was read has no row; it is not written.
+                    s_update4 = ""
                 End If
 
                 'ID
@@ -699,7 +704,7 @@ Public Class 一覧
                 If DGV2.Rows(nCnt \ 5).Cells(nCnt Mod 5).Style.BackColor = Color.White Then
                     s_update2 = 0
                 End If
-                If Mid(s_update3, nMonth, 1) <> s_update2 Then
+                If s_update4 <> "" And Mid(s_update3, nMonth, 1) <> s_update2 Then
                     ' Only the character at position nMonth is replaced. With "0101", nMonth 3 and
                     ' flag 1, the new value is "01" + "1" + "1" = "0111".
                     s_update = "UPDATE kanri set " + s_data + " = '" + Mid(s_update3, 1, nMonth - 1) + s_update2 + Mid(s_update3, nMonth + 1) + "' WHERE 管理ID = " + s_update4
@@ -719,6 +724,7 @@ Public Class 一覧
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
+            DBAcsClose()
         End Try
     End Sub
 
@@ -821,6 +827,7 @@ Public Class 一覧
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
+            DBAcsClose()
         End Try
     End Sub
 
@@ -886,6 +893,8 @@ Public Class 一覧
                     dr.Close()
                 Else
                     dr.Close()
+                    ' A record deleted since the list was read has no row; it is not written.
+                    s_update4 = ""
                 End If
                 '初期化
                 s_update2 = ""
@@ -911,7 +920,7 @@ Public Class 一覧
                 ' After Exit For, nRet is the count of filled cells; after a full loop VB leaves
                 ' the counter at 7. The compared slice ends at position nMonth: with nMonth 10 and
                 ' 7 cells it is Mid(s, 4, 7), which covers positions 4 to 10.
-                If Mid(s_update3, nMonth - nRet + 1, nRet) <> s_update2 Then
+                If s_update4 <> "" And Mid(s_update3, nMonth - nRet + 1, nRet) <> s_update2 Then
 
                     ' Positions before the shown window and after nMonth are kept as stored, and
                     ' the edited window is spliced between them. For nMonth 10 and 7 cells that is
@@ -935,6 +944,7 @@ Public Class 一覧
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
+            DBAcsClose()
         End Try
     End Sub
 

@@ -125,6 +125,7 @@ Public Class 検索_下右
             If myCommand IsNot Nothing Then
                 myCommand.Parameters.Clear()
             End If
+            DBAcsClose()
         End Try
     End Sub
 End Class

@@ -37,6 +37,7 @@ Public Class EntryTests
         ClickCell(Child(Of 検索)().DGV1, 0, 1)
         Dim form = Child(Of New_F)()
         Assert.Equal({"2", "鈴木花子", "19800512"}, {form.d_001.Text, form.d_002.Text, form.d_006.Text})
+        Assert.Null(Set1.cnAcs)
         form.d_002.Text = "佐藤花子"
         Assert.Equal({"登録しますがよろしいですか？"}, Answer(DialogResult.OK, AddressOf form.b_001.PerformClick))
         Assert.False(form.Visible)

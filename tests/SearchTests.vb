@@ -36,6 +36,11 @@ Public Class SearchTests
         search.d_003.Text = "山田太郎町"
         search.SB_001.PerformClick()
         Assert.Equal({"山田太郎"}, Names(search.DGV1))
+        ' The checked option's box is empty: the address is ignored, and the connection closed.
+        search.RB1.Checked = True
+        search.SB_001.PerformClick()
+        Assert.Equal({"山田太郎", "鈴木花子"}, Names(search.DGV1))
+        Assert.Null(Set1.cnAcs)
 
         search.d_003.Text = ""
         search.SB_001.PerformClick()
@@ -57,6 +62,12 @@ Public Class SearchTests
         Assert.Equal({"鈴木花子　1980年05月12日", "〒7100033", "岡山県鈴木花子町", "℡：0862223333", "同級生"},
                      {details.T_001.Text, details.T_002.Text, details.T_003.Text, details.T_004.Text, details.T_005.Text})
         Assert.True(details.i_002.Visible)
+
+        Query("UPDATE kanri SET 生年月日 = '' WHERE 管理ID = 1; UPDATE kanri SET 生年月日 = '1980/05/12' WHERE 管理ID = 2")
+        ClickCell(search.DGV1, 2, 0)
+        Assert.Equal("山田太郎　0000年00月00日", details.T_001.Text)
+        Assert.Single(Answer(DialogResult.OK, Sub() ClickCell(search.DGV1, 2, 1)))
+        Assert.Null(Set1.cnAcs)
     End Sub
 
     <Fact>
