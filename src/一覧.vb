@@ -21,8 +21,7 @@ Public Class 一覧
             '編集中？
             If Set1.set_flag = 1 Then
                 Set1.ret_mes = MsgBox("編集中のデータがありますが、よろしいですか？", MsgBoxStyle.OkCancel)
-                ' 2 is the Cancel result of an OK/Cancel message box.
-                If Set1.ret_mes = 2 Then
+                If Set1.ret_mes = MsgBoxResult.Cancel Then
                     Exit Sub
                 End If
                 Set1.set_flag = 0
@@ -68,7 +67,7 @@ Public Class 一覧
             '編集中？
             If Set1.set_flag = 1 Then
                 Set1.ret_mes = MsgBox("編集中のデータがありますが、よろしいですか？", MsgBoxStyle.OkCancel)
-                If Set1.ret_mes = 2 Then
+                If Set1.ret_mes = MsgBoxResult.Cancel Then
                     Exit Sub
                 End If
                 Set1.set_flag = 0
@@ -178,7 +177,7 @@ Public Class 一覧
             '編集中？
             If Set1.set_flag = 1 Then
                 Set1.ret_mes = MsgBox("編集中のデータがありますが、よろしいですか？", MsgBoxStyle.OkCancel)
-                If Set1.ret_mes = 2 Then
+                If Set1.ret_mes = MsgBoxResult.Cancel Then
                     Exit Sub
                 End If
                 Set1.set_flag = 0
@@ -197,7 +196,7 @@ Public Class 一覧
             '編集中？
             If Set1.set_flag = 1 Then
                 Set1.ret_mes = MsgBox("変更しますが、よろしいですか？", MsgBoxStyle.OkCancel)
-                If Set1.ret_mes = 2 Then
+                If Set1.ret_mes = MsgBoxResult.Cancel Then
                     Exit Sub
                 End If
                 Set1.set_flag = 0
@@ -537,7 +536,7 @@ Public Class 一覧
             '編集中？
             If Set1.set_flag = 1 Then
                 Set1.ret_mes = MsgBox("編集中のデータがありますが、よろしいですか？", MsgBoxStyle.OkCancel)
-                If Set1.ret_mes = 2 Then
+                If Set1.ret_mes = MsgBoxResult.Cancel Then
                     Exit Sub
                 End If
                 Set1.set_flag = 0
@@ -589,7 +588,7 @@ Public Class 一覧
             '編集中？
             If Set1.set_flag = 1 Then
                 Set1.ret_mes = MsgBox("編集中のデータがありますが、よろしいですか？", MsgBoxStyle.OkCancel)
-                If Set1.ret_mes = 2 Then
+                If Set1.ret_mes = MsgBoxResult.Cancel Then
                     Exit Sub
                 End If
                 Set1.set_flag = 0
