@@ -20,7 +20,6 @@ Public Class Main_F
     End Sub
 
     Private Sub Main_F_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim sRec As String = ""
         Dim Start_Flg As Boolean = False
         'バージョンチェック
         Try
@@ -63,7 +62,6 @@ Public Class Main_F
 
     Private Sub V_001_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles V_001.Click
 
-        Dim sRec As String = ""
         Dim Start_Flg As Boolean = False
 
         Try

@@ -28,11 +28,8 @@ Public Class New_F
     End Sub
 
     Private Sub b_001_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b_001.Click
-        Dim msg As String = ""
-        Dim sMsg As String
         Dim kCenter As Boolean = False
         Dim Resultn As Integer = 0
-        Dim year1 As Integer
         Dim jnd As Integer = 0
         Dim nen_sa As Integer = 0
         Dim vd As String
@@ -160,7 +157,6 @@ Public Class New_F
     End Sub
 
     Private Sub data_load()
-        Dim msg As String = ""
         Dim kCenter As Boolean = False
         Dim i As Integer = 0
 

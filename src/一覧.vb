@@ -225,7 +225,6 @@ Public Class 一覧
         Dim nRet As Integer
         Dim nCnt As Integer
         Dim nCnt2 As Integer
-        Dim sSQL As String = ""
         Dim blnRet As Boolean = False
         Dim ret As Integer
         Dim nMonth As Integer
@@ -350,19 +349,13 @@ Public Class 一覧
 
     Public Sub data_read2()
         '１：年度別一覧
-        Dim nRet As Integer
         Dim nCnt As Integer
-        Dim nCnt2 As Integer
-        Dim sSQL As String = ""
         Dim blnRet As Boolean = False
-        Dim ret As Integer
         Dim nMonth As Integer
         Dim str_data(4) As String
 
         Try
             nCnt = 0
-            nCnt2 = 0
-            ret = 0
             DGV2.Rows.Clear()
             blnRet = Set1.DBAcsConnect()
             If Not blnRet Then
@@ -421,16 +414,13 @@ Public Class 一覧
         '2:月ハガキ別一覧表示
         Dim nCnt As Integer
         Dim nCnt2 As Integer
-        Dim sSQL As String = ""
         Dim blnRet As Boolean = False
-        Dim ret As Integer
         Dim nMonth As Integer
         Dim str_data() As String
         Dim item_data As String
         Try
             nCnt = 0
             nCnt2 = 0
-            ret = 0
             ReDim str_data(6)
             item_data = ""
             DGV2.Rows.Clear()
@@ -840,7 +830,6 @@ Public Class 一覧
         Dim ss_update() As String
         Dim s_update2 As String = ""
         Dim blnRet As Boolean = False
-        Dim ret As Integer = 0
         Dim nMonth As Integer
         Dim s_update As String = ""
         Try
@@ -852,7 +841,6 @@ Public Class 一覧
             s_update3 = ""
             ReDim ss_update(6)
             s_update2 = ""
-            ret = 0
             s_update = ""
             blnRet = Set1.DBAcsConnect()
             If Not blnRet Then
@@ -903,7 +891,6 @@ Public Class 一覧
                     ' marks the end of the stored window.
                     If DGV2.Rows(nRet2).Cells(nRet + 2).Value = "" Then
                         'データ無しの場合
-                        ret = nRet
                         Exit For
                     End If
                     If DGV2.Rows(nRet2).Cells(nRet + 2).Value = "○" Then

@@ -17,9 +17,7 @@ Public Class 検索
     End Sub
 
     Private Sub 検索_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim sSQL As String = ""
         Dim sRes As Boolean = False
-        Dim i As Integer = 0
         Try
             sRes = DBAcsConnect()
             If Not sRes Then
@@ -32,7 +30,6 @@ Public Class 検索
             myCommand.Transaction = trn
             myCommand.CommandText = "SELECT * FROM kanri WHERE 削除フラグ = False Order By 管理ID"
             dr = myCommand.ExecuteReader()
-            Dim iKaisu As Integer = 0
             If dr.HasRows Then
                 Do While dr.Read()
                     Me.DGV1.Rows.Add("編集", nz(dr("管理ID"), ""), nz(dr("名前"), ""), nz(dr("住所"), ""))
@@ -76,10 +73,8 @@ Public Class 検索
 
                 ID_Set = DGV1.Rows(e.RowIndex).Cells(1).Value
 
-                Dim sSQL As String = ""
 
                 Dim sRes As Boolean = False
-                Dim i As Integer = 0
                 sRes = DBAcsConnect()
                 If Not sRes Then
                     End
@@ -90,7 +85,6 @@ Public Class 検索
                 myCommand.Transaction = trn
                 myCommand.CommandText = "SELECT * FROM kanri WHERE 管理ID =" & ID_Set & " AND 削除フラグ = False"
                 dr = myCommand.ExecuteReader()
-                Dim iKaisu As Integer = 0
                 If dr.HasRows Then
                     Do While dr.Read()
                         Menu_frmB_2.Text = "詳細情報－管理ID：" & ID_Set
@@ -115,9 +109,7 @@ Public Class 検索
     End Sub
 
     Private Sub SB_001_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SB_001.Click
-        Dim sSQL As String = ""
         Dim sRes As Boolean = False
-        Dim i As Integer = 0
         Try
             DGV1.Rows.Clear()
             sRes = DBAcsConnect()

@@ -37,17 +37,13 @@ Public Class 検索_下右
     'はがき一覧ページ表示
     Private Sub i_002_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles i_002.Click
 
-        Dim getcom As String = ""
         Dim buff_jok As Boolean = False
         Dim pp As Integer = 0
         Dim year_temp As Integer = 0
-        Dim sp As Integer = 0
-        Dim ep As Integer = 0
         Dim year_work As Integer
         Dim yaku(4) As String
         Dim msg_temp As String = ""
         Dim stockA() As String
-        ReDim stockA(1)
 
         Try
             '検索条件をチェック後通信文の編集
