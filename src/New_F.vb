@@ -28,7 +28,7 @@ Public Class New_F
     End Sub
 
     Private Sub b_001_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b_001.Click
-        Dim kCenter As Boolean = False
+        Dim blnRet As Boolean = False
         Dim Resultn As Integer = 0
         Dim jnd As Integer = 0
         Dim nen_sa As Integer = 0
@@ -48,10 +48,10 @@ Public Class New_F
                 jnd = jnd + 1
             End While
 
-            kCenter = DBAcsConnect()
+            blnRet = DBAcsConnect()
             ' End stops the whole application, not just this form, when the connection cannot be
             ' opened.
-            If kCenter = False Then End
+            If blnRet = False Then End
             myCommand.Connection = cnAcs
             myCommand.CommandTimeout = 20
             '----ﾄﾗﾝｻﾞｸｼｮﾝｽﾀｰﾄ
@@ -119,7 +119,7 @@ Public Class New_F
             myCommand.Parameters.Clear()
 
             trn.Commit()
-            kCenter = DBAcsClose()
+            blnRet = DBAcsClose()
 
             '値をクリア
             d_001.Text = ""
@@ -157,12 +157,12 @@ Public Class New_F
     End Sub
 
     Private Sub data_load()
-        Dim kCenter As Boolean = False
+        Dim blnRet As Boolean = False
         Dim i As Integer = 0
 
         Try
-            kCenter = DBAcsConnect()
-            If kCenter = False Then End
+            blnRet = DBAcsConnect()
+            If blnRet = False Then End
             myCommand.Connection = cnAcs
             myCommand.CommandTimeout = 20
             '----ﾄﾗﾝｻﾞｸｼｮﾝｽﾀｰﾄ

@@ -7,14 +7,14 @@ Public Class TOP
 
         Private Sub top_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim MachineName As String
+        Dim ProcessName As String
 
         Dim myProcess() As Process
 
-        MachineName = Process.GetCurrentProcess().ProcessName
-        myProcess = Process.GetProcessesByName(MachineName)
+        ProcessName = Process.GetCurrentProcess().ProcessName
+        myProcess = Process.GetProcessesByName(ProcessName)
         ' Under Mono another copy goes by the runtime's name; only its command line names the program.
-        myProcess = myProcess.Concat(Process.GetProcessesByName("mono-sgen").Where(Function(p) IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(MachineName & ".exe"))).ToArray()
+        myProcess = myProcess.Concat(Process.GetProcessesByName("mono-sgen").Where(Function(p) IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(ProcessName & ".exe"))).ToArray()
 
         ' This process is always in the list, so an upper bound above zero means another copy is
         ' already running.
