@@ -40,14 +40,19 @@ Public Class SecondCopyTests
         Dim first = Process.Start(copy)
         ' The splash shows once the first copy has looked for others.
         Process.Start("xdotool", "search --sync --onlyvisible --name ^Form1$").WaitForExit(30000)
+        ' A box that an earlier test answered here stays on the screen, named as the program, until this process handles its events.
+        Application.DoEvents()
         Dim second = Process.Start(copy)
-        ' Its box is the one window named after the program; a press of Return answers it.
-        Dim answer = Process.Start("xdotool", "search --sync --name ^part$ key --window %1 Return")
+        ' Its box is the one window named after the program; a press of Return answers it, once the box takes keys.
+        Dim until = Date.Now.AddSeconds(30)
+        While Not second.WaitForExit(500) AndAlso Date.Now < until
+            Process.Start("xdotool", "search --onlyvisible --name ^part$ key --window %1 Return").WaitForExit()
+        End While
         Try
-            Assert.True(second.WaitForExit(30000))
+            Assert.True(second.HasExited)
             Assert.False(first.HasExited)
         Finally
-            For Each started In {first, second, answer}
+            For Each started In {first, second}
                 If Not started.HasExited Then started.Kill()
             Next
             IO.File.Delete(IO.Path.Combine(folder, "data"))
